@@ -23,7 +23,7 @@
 		<telerik:RadAjaxManager ID="RadAjaxManager1" runat="server" />
 		<telerik:RadAjaxPanel ID="MainPanel" runat="server">
 			<telerik:RadAjaxPanel ID="RadAjaxPanel1" runat="server">
-				<asp:Image ID="Image2" runat="server" AlternateText="Remote Session" />
+				<asp:Image ID="Image2" runat="server" />
 				<telerik:RadTabStrip ID="RadTabStrip1" runat="server" />
 				<telerik:RadMultiPage ID="RadMultiPage1" runat="server">
 					<telerik:RadPageView ID="PasswordDetailsPage" runat="server">
