@@ -55,7 +55,7 @@ Public Class remotesessionlauncher_provideaccessreason
 			Session("RSL_HostID") = Nothing
 
 			Dim javaScript As String = "openConnection('" & url & "');"
-			ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", javaScript.ToString(), True)
+			ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", javaScript, True)
 
 		End If
 
